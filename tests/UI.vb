@@ -44,7 +44,7 @@ Module UI
 
     ''' <summary>
     ''' Runs action while each message box it shows is answered with the next of answers (its first
-    ''' button once they run out), and returns what the boxes said, each as "caption|text".
+    ''' button once they run out), and returns what the boxes said.
     ''' </summary>
     Function Answering(ByVal action As Action, ByVal ParamArray answers() As String) As List(Of String)
         Dim said As New List(Of String)
@@ -55,7 +55,7 @@ Module UI
                                        If box.GetType().Name <> "MessageBoxForm" OrElse Not box.Visible OrElse Not answered.Add(box) Then Continue For
                                        Dim buttons() As Button = box.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
                                        Dim answer As String = If(said.Count < answers.Length, answers(said.Count), buttons(0).Text)
-                                       said.Add(box.Text & "|" & CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                                       said.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
                                        buttons.First(Function(b) b IsNot Nothing AndAlso b.Text = answer).PerformClick()
                                    Next
                                End Sub
