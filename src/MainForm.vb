@@ -892,6 +892,7 @@ Public Partial Class MainForm
                 'Applications
                 If searchfor.Extension.toLower = ".exe" Then
                     If searchfor.FullName.ToLower.Contains("setup") Or searchfor.FullName.ToLower.Contains("install") Then
+                        lbFiles.Items.Add(searchfor.Name)
                         chApp.Enabled = True
                         If Unsorted And chApp.Checked Then unsort.AppendText(searchfor.Name & vbNewLine)
                     Else

@@ -30,6 +30,17 @@ Public Class SortTests
     End Sub
 
     <Fact>
+    Sub GoAfterListCountsEachFileOnce()
+        Run(Sub()
+                Dim folder As String = NewFolder("setup.exe", "a.zip")
+                Dim main = Start(folder, folder & "/out")
+                Answering(Sub() main.btnList.PerformClick())
+                Answering(Sub() main.Button1.PerformClick())
+                Assert.EndsWith("(2/2)", main.lblFile.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub GoSortsIntoTheAdvancedLayoutAndWritesTheIndex()
         Run(Sub()
                 Dim folder As String = NewFolder("setup.exe", "tool.exe", "prog.com", "pkg.msi", "x.torrent", "a.zip", "song.mp3", "taken.png", "b.txt")
