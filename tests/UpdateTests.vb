@@ -1,6 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
-
 Public Class UpdateTests
     Function FreePort() As Integer
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
