@@ -11,7 +11,7 @@ Public Class StartTests
                 Assert.True(main.chArc.Checked And main.chDoc.Checked)
                 Assert.False(main.chApp.Enabled Or main.chImg.Enabled Or main.chMedia.Enabled)
                 Dim said = Answering(Sub() main.AboutToolStripMenuItemClick(Nothing, EventArgs.Empty))
-                Assert.StartsWith("Desktop Sorter v3.0.0.0", said(0))
+                Assert.Equal("Desktop Sorter v3.0.0.0" & vbNewLine & vbNewLine & "Copyright © 2026", said(0))
             End Sub)
     End Sub
 
