@@ -103,7 +103,7 @@ System.EventArgs) Handles closeToolStripMenuItem.Click
 
         listBox3.Items.Clear()
         For Each ln In INDEX
-            If Not listBox3.Items.Contains(ln.Split("|")(2)) And ln.Split("|")(1).ToLower = listbox2.SelectedItem.ToString Then
+            If Not listBox3.Items.Contains(ln.Split("|")(2)) And ln.Split("|")(0).ToLower = listBox1.SelectedItem.ToString.ToLower And ln.Split("|")(1).ToLower = listbox2.SelectedItem.ToString.ToLower Then
                 listBox3.Items.Add(ln.Split("|")(2))
             End If
         Next
@@ -188,7 +188,7 @@ System.EventArgs) Handles closeToolStripMenuItem.Click
 
         If MainForm.simple = False Then
             For Each ln In INDEX
-                If Not listbox2.Items.Contains(ln.Split("|")(1)) And ln.Split("|")(0).ToLower = listBox1.SelectedItem.ToString Then
+                If Not listbox2.Items.Contains(ln.Split("|")(1)) And ln.Split("|")(0).ToLower = listBox1.SelectedItem.ToString.ToLower Then
                     listbox2.Items.Add(ln.Split("|")(1))
                 End If
             Next
@@ -205,7 +205,7 @@ System.EventArgs) Handles closeToolStripMenuItem.Click
             For Each ln In INDEX
 
 
-                If Not listBox3.Items.Contains(ln.Split("|")(1)) And ln.Split("|")(0).ToLower = listBox1.SelectedItem.ToString Then
+                If Not listBox3.Items.Contains(ln.Split("|")(1)) And ln.Split("|")(0).ToLower = listBox1.SelectedItem.ToString.ToLower Then
                     listBox3.Items.Add(ln.Split("|")(2))
                 End If
             Next

@@ -43,31 +43,31 @@ Public Partial Class MainForm
     End Sub
     
     ''' <summary>
-    ''' Loads the extension lists for the current mode from the Simple or Advanced folder. The paths
-    ''' are relative, so they resolve against the process working directory, not
-    ''' Application.StartupPath. A missing file throws, and each caller reports it through its own
-    ''' Catch. Every scan calls this first, so a change to simple is picked up on the next scan.
+    ''' Loads the extension lists for the current mode from the Simple or Advanced folder beside the
+    ''' executable (Application.StartupPath), whatever the working directory. A missing file throws,
+    ''' and each caller reports it through its own Catch. Every scan calls this first, so a change
+    ''' to simple is picked up on the next scan.
     ''' Each list line is "extension,subfolder", and lines starting with ";" are skipped.
     ''' </summary>
     Public Sub ModeCheck
         If Not simple Then
-            EXTARC = File.ReadAllLines("Advanced\EXTARC.DS3")
-            EXTDSK = File.ReadAllLines("Advanced\EXTDSK.DS3")
-            EXTIMG = File.ReadAllLines("Advanced\EXTIMG.DS3")
-            EXTMAP = File.ReadAllLines("Advanced\EXTMAP.DS3")
-            EXTMEDIA = File.ReadAllLines("Advanced\EXTMEDIA.DS3")
-            EXTSCR = File.ReadAllLines("Advanced\EXTSCR.DS3")
-            EXTDOC = File.ReadAllLines("Advanced\EXTDOC.DS3")
-            EXTMISC = File.ReadAllLines("Advanced\EXTMISC.DS3")
+            EXTARC = File.ReadAllLines(Application.StartupPath & "\Advanced\EXTARC.DS3")
+            EXTDSK = File.ReadAllLines(Application.StartupPath & "\Advanced\EXTDSK.DS3")
+            EXTIMG = File.ReadAllLines(Application.StartupPath & "\Advanced\EXTIMG.DS3")
+            EXTMAP = File.ReadAllLines(Application.StartupPath & "\Advanced\EXTMAP.DS3")
+            EXTMEDIA = File.ReadAllLines(Application.StartupPath & "\Advanced\EXTMEDIA.DS3")
+            EXTSCR = File.ReadAllLines(Application.StartupPath & "\Advanced\EXTSCR.DS3")
+            EXTDOC = File.ReadAllLines(Application.StartupPath & "\Advanced\EXTDOC.DS3")
+            EXTMISC = File.ReadAllLines(Application.StartupPath & "\Advanced\EXTMISC.DS3")
         ElseIf simple
-            EXTARC = File.ReadAllLines("Simple\EXTARC.DS3")
-            EXTDSK = File.ReadAllLines("Simple\EXTDSK.DS3")
-            EXTIMG = File.ReadAllLines("Simple\EXTIMG.DS3")
-            EXTMAP = File.ReadAllLines("Simple\EXTMAP.DS3")
-            EXTMEDIA = File.ReadAllLines("Simple\EXTMEDIA.DS3")
-            EXTSCR = File.ReadAllLines("Simple\EXTSCR.DS3")
-            EXTDOC = File.ReadAllLines("Simple\EXTDOC.DS3")
-            EXTMISC = File.ReadAllLines("Simple\EXTMISC.DS3")
+            EXTARC = File.ReadAllLines(Application.StartupPath & "\Simple\EXTARC.DS3")
+            EXTDSK = File.ReadAllLines(Application.StartupPath & "\Simple\EXTDSK.DS3")
+            EXTIMG = File.ReadAllLines(Application.StartupPath & "\Simple\EXTIMG.DS3")
+            EXTMAP = File.ReadAllLines(Application.StartupPath & "\Simple\EXTMAP.DS3")
+            EXTMEDIA = File.ReadAllLines(Application.StartupPath & "\Simple\EXTMEDIA.DS3")
+            EXTSCR = File.ReadAllLines(Application.StartupPath & "\Simple\EXTSCR.DS3")
+            EXTDOC = File.ReadAllLines(Application.StartupPath & "\Simple\EXTDOC.DS3")
+            EXTMISC = File.ReadAllLines(Application.StartupPath & "\Simple\EXTMISC.DS3")
         End If
     End Sub
     
@@ -236,6 +236,10 @@ Public Partial Class MainForm
     Public Sub Scan(ByVal folder As String)
         Try
             ModeCheck
+            ' Recounts the matches now, so the bar's range covers files added or a mode changed
+            ' since the last Prescan.
+            Rescan(folder, False)
+            Prog1.Maximum = lbFiles.Items.Count
             
             'Checking for existing directories
             For Each foundFile As String In My.Computer.FileSystem.GetFiles(folder)
@@ -372,7 +376,7 @@ Public Partial Class MainForm
                             End If
                             Prog1.Value += 1
                             
-                            If Not File.Exists(fldrsorted & "\" & extarcs.Split(",")(1) & "\" & searchfor.Name) Then
+                            If File.Exists(searchfor.FullName) And Not File.Exists(fldrsorted & "\" & extarcs.Split(",")(1) & "\" & searchfor.Name) Then
                                 lblFile.Text = "File: " & searchfor.Name & " (" & Prog1.Value & "/" & lbFiles.Items.Count & ")"
                                 File.Move(searchfor.FullName,fldrsorted & "\" & extarcs.Split(",")(1) & "\" & searchfor.Name)
                             End If
@@ -392,7 +396,7 @@ Public Partial Class MainForm
                             End If
                             Prog1.Value += 1
                             
-                            If Not File.Exists(fldrsorted & "\" & extdocs.Split(",")(1) & "\" & searchfor.Name) Then
+                            If File.Exists(searchfor.FullName) And Not File.Exists(fldrsorted & "\" & extdocs.Split(",")(1) & "\" & searchfor.Name) Then
                                 lblFile.Text = "File: " & searchfor.Name & " (" & Prog1.Value & "/" & lbFiles.Items.Count & ")"
                                 File.Move(searchfor.FullName,fldrsorted & "\" & extdocs.Split(",")(1) & "\" & searchfor.Name)
                             End If
@@ -413,7 +417,7 @@ Public Partial Class MainForm
                             End If
                             Prog1.Value += 1
                             
-                            If Not File.Exists(fldrsorted & "\" & extdsks.Split(",")(1) & "\" & searchfor.Name) Then
+                            If File.Exists(searchfor.FullName) And Not File.Exists(fldrsorted & "\" & extdsks.Split(",")(1) & "\" & searchfor.Name) Then
                                 lblFile.Text = "File: " & searchfor.Name & " (" & Prog1.Value & "/" & lbFiles.Items.Count & ")"
                                 File.Move(searchfor.FullName,fldrsorted & "\" & extdsks.Split(",")(1) & "\" & searchfor.Name)
                             End If
@@ -453,7 +457,7 @@ Public Partial Class MainForm
                             End If
                             Prog1.Value += 1
                             
-                            If Not File.Exists(fldrsorted & "\" & extimgs.Split(",")(1) & "\" & searchfor.Name) Then
+                            If File.Exists(searchfor.FullName) And Not File.Exists(fldrsorted & "\" & extimgs.Split(",")(1) & "\" & searchfor.Name) Then
                                 lblFile.Text = "File: " & searchfor.Name & " (" & Prog1.Value & "/" & lbFiles.Items.Count & ")"
                                 File.Move(searchfor.FullName,fldrsorted & "\" & extimgs.Split(",")(1) & "\" & searchfor.Name)
                             End If
@@ -474,7 +478,7 @@ Public Partial Class MainForm
                             End If
                             Prog1.Value += 1
                             
-                            If Not File.Exists(fldrsorted & "\" & extmaps.Split(",")(1) & "\" & searchfor.Name) Then
+                            If File.Exists(searchfor.FullName) And Not File.Exists(fldrsorted & "\" & extmaps.Split(",")(1) & "\" & searchfor.Name) Then
                                 lblFile.Text = "File: " & searchfor.Name & " (" & Prog1.Value & "/" & lbFiles.Items.Count & ")"
                                 File.Move(searchfor.FullName,fldrsorted & "\" & extmaps.Split(",")(1) & "\" & searchfor.Name)
                             End If
@@ -496,7 +500,7 @@ Public Partial Class MainForm
                             End If
                             Prog1.Value += 1
                             
-                            If Not File.Exists(fldrsorted & "\" & extmedias.Split(",")(1) & "\" & searchfor.Name) Then
+                            If File.Exists(searchfor.FullName) And Not File.Exists(fldrsorted & "\" & extmedias.Split(",")(1) & "\" & searchfor.Name) Then
                                 lblFile.Text = "File: " & searchfor.Name & " (" & Prog1.Value & "/" & lbFiles.Items.Count & ")"
                                 File.Move(searchfor.FullName,fldrsorted & "\" & extmedias.Split(",")(1) & "\" & searchfor.Name)
                             End If
@@ -518,7 +522,7 @@ Public Partial Class MainForm
                             End If
                             Prog1.Value += 1
                             
-                            If Not File.Exists(fldrsorted & "\" & extscrs.Split(",")(1) & "\" & searchfor.Name) Then
+                            If File.Exists(searchfor.FullName) And Not File.Exists(fldrsorted & "\" & extscrs.Split(",")(1) & "\" & searchfor.Name) Then
                                 lblFile.Text = "File: " & searchfor.Name & " (" & Prog1.Value & "/" & lbFiles.Items.Count & ")"
                                 File.Move(searchfor.FullName,fldrsorted & "\" & extscrs.Split(",")(1) & "\" & searchfor.Name)
                             End If
@@ -540,7 +544,7 @@ Public Partial Class MainForm
                             End If
                             Prog1.Value += 1
                             
-                            If Not File.Exists(fldrsorted & "\" & extmiscs.Split(",")(1) & "\" & searchfor.Name) Then
+                            If File.Exists(searchfor.FullName) And Not File.Exists(fldrsorted & "\" & extmiscs.Split(",")(1) & "\" & searchfor.Name) Then
                                 lblFile.Text = "File: " & searchfor.Name & " (" & Prog1.Value & "/" & lbFiles.Items.Count & ")"
                                 File.Move(searchfor.FullName,fldrsorted & "\" & extmiscs.Split(",")(1) & "\" & searchfor.Name)
                             End If
@@ -661,7 +665,7 @@ Public Partial Class MainForm
     End Sub
     
     Public Sub Button2Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
-        SorterFLDR1.ShowDialog
+        If SorterFLDR1.ShowDialog <> DialogResult.OK Then Exit Sub
         If SorterFLDR1.SelectedPath <> "" And Directory.Exists(SorterFLDR1.SelectedPath) Then
             ' Choosing a folder to sort also resets the destination to its "Sorted Files"
             ' subfolder, and this assignment reruns Prescan through TextChanged.
@@ -673,7 +677,7 @@ Public Partial Class MainForm
     End Sub
     
     Public Sub Button3Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
-        SorterFLDR1.ShowDialog
+        If SorterFLDR1.ShowDialog <> DialogResult.OK Then Exit Sub
         If SorterFLDR1.SelectedPath <> "" And Directory.Exists(SorterFLDR1.SelectedPath) Then
             sorteddir.Text = SorterFLDR1.SelectedPath
             fldrsorted = sorteddir.Text

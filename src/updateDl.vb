@@ -58,7 +58,7 @@ Public Partial Class updatedl
 							BtnStop.Enabled = False
 							sv_version = File.ReadAllLines(Application.StartupPath + "\sv_version")
 							sv_app_ver.Text = sv_version(0)
-							If cl_app_ver.Text < sv_app_ver.Text Then
+							If New Version(cl_app_ver.Text) < New Version(sv_app_ver.Text) Then
 								'new version
 								lbl_answer.Text = "An update is available."
 								Dim askUpper1 As MsgBoxResult

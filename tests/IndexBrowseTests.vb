@@ -27,11 +27,21 @@ Public Class IndexBrowseTests
                 Assert.True(browse.button1.Enabled And browse.button2.Enabled)
 
                 File.WriteAllText(sorted & "/archives/zip/b.zip", "")
+                Directory.CreateDirectory(sorted & "/Docs/PDF")
+                File.WriteAllText(sorted & "/Docs/PDF/c.pdf", "")
+                Directory.CreateDirectory(sorted & "/backup/zip")
+                File.WriteAllText(sorted & "/backup/zip/old.zip", "")
                 Assert.Equal("File index update complete", Answering(Sub() browse.updateFileIndexToolStripMenuItem.PerformClick()).Single())
                 Assert.Contains("archives|zip|b.zip", File.ReadAllLines(sorted & "/INDEX"))
+                browse.listBox1.SelectedItem = "Docs"
+                browse.listbox2.SelectedItem = "PDF"
+                Assert.Equal({"c.pdf"}, Items(browse.listBox3))
+                browse.listBox1.SelectedItem = "archives"
+                browse.listbox2.SelectedItem = "zip"
+                Assert.Equal({"a.zip", "b.zip"}, Items(browse.listBox3))
                 Directory.CreateDirectory(sorted & "/documents")
                 browse.refreshToolStripMenuItem.PerformClick()
-                Assert.Equal({"archives", "documents", "media"}, Items(browse.listBox1))
+                Assert.Equal({"archives", "backup", "Docs", "documents", "media"}, Items(browse.listBox1))
                 File.Delete(sorted & "/INDEX")
                 Assert.Equal("No file index file in folder: " & sorted, Answering(Sub() browse.refreshToolStripMenuItem.PerformClick()).Single())
                 Assert.Empty(browse.listBox1.Items)
@@ -57,6 +67,11 @@ Public Class IndexBrowseTests
                 Assert.Equal({"media\song.mp3"}, Items(browse.listBox3))
                 browse.listBox3.SelectedIndex = 0
                 Assert.Equal(sorted & "\media\song.mp3", browse.lbFile.Text)
+                Directory.CreateDirectory(sorted & "/Docs")
+                File.WriteAllText(sorted & "/Docs/c.pdf", "")
+                Answering(Sub() browse.updateFileIndexToolStripMenuItem.PerformClick())
+                browse.listBox1.SelectedItem = "Docs"
+                Assert.Equal({"c.pdf"}, Items(browse.listBox3))
             End Sub)
     End Sub
 End Class

@@ -75,6 +75,52 @@ Public Class SortTests
     End Sub
 
     <Fact>
+    Sub GoRecountsTheFilesAndMovesEachOnce()
+        Dim list As String = Path.Combine(Application.StartupPath, "Advanced", "EXTARC.DS3")
+        Dim lines() As String = File.ReadAllLines(list)
+        Try
+            Run(Sub()
+                    Dim folder As String = NewFolder("a.zip")
+                    Dim sorted As String = folder & "/out"
+                    Directory.CreateDirectory(sorted)
+                    Dim main = Start(folder, sorted)
+                    File.WriteAllText(folder & "/b.zip", "")
+                    File.WriteAllText(folder & "/c.zip", "")
+                    Assert.Empty(Answering(Sub() main.Button1.PerformClick()))
+                    Assert.Equal(3, Directory.GetFiles(sorted & "/archives/zip").Length)
+                    File.AppendAllText(list, ".zip,archives\backup" & vbNewLine)
+                    File.WriteAllText(folder & "/d.zip", "")
+                    Assert.Empty(Answering(Sub() main.Button1.PerformClick()))
+                    Assert.True(File.Exists(sorted & "/archives/zip/d.zip"))
+                    Assert.Equal(4, File.ReadAllLines(sorted & "/INDEX").Length)
+                End Sub)
+        Finally
+            File.WriteAllLines(list, lines)
+        End Try
+    End Sub
+
+    <Fact>
+    Sub CancelledFolderChoiceChangesNeitherFolder()
+        Run(Sub()
+                Dim folder As String = NewFolder()
+                Dim main = Start(folder, folder & "/out")
+                main.SorterFLDR1.SelectedPath = NewFolder()
+                Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+                AddHandler timer.Tick, Sub()
+                                           For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                               If dialog IsNot main Then dialog.Close()
+                                           Next
+                                       End Sub
+                timer.Start()
+                main.Button2.PerformClick()
+                main.Button3.PerformClick()
+                timer.Dispose()
+                Assert.Equal(folder, main.sortdir.Text)
+                Assert.Equal(folder & "/out", main.sorteddir.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub GoChecksCategoriesAndBothFolders()
         Run(Sub()
                 Dim folder As String = NewFolder("a.zip")

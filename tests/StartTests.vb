@@ -1,16 +1,21 @@
 Public Class StartTests
     <Fact>
     Sub StartLoadsSettingsAndChecksCategories()
+        Dim here As String = Directory.GetCurrentDirectory()
         Run(Sub()
                 Dim folder As String = NewFolder("a.zip", "b.txt")
-                Dim main = Start(folder, folder & "/out", simple:=True, fade:=True)
+                Directory.SetCurrentDirectory(folder)
+                Dim main As Desktop_Sorter_3.MainForm = Nothing
+                Dim said = Answering(Sub() main = Start(folder, folder & "/out", simple:=True, fade:=True))
+                Directory.SetCurrentDirectory(here)
+                Assert.Empty(said)
                 Assert.Equal(folder, main.sortdir.Text)
                 Assert.Equal(folder & "/out", main.sorteddir.Text)
                 Assert.True(main.go)
                 Assert.True(main.simple)
                 Assert.True(main.chArc.Checked And main.chDoc.Checked)
                 Assert.False(main.chApp.Enabled Or main.chImg.Enabled Or main.chMedia.Enabled)
-                Dim said = Answering(Sub() main.AboutToolStripMenuItemClick(Nothing, EventArgs.Empty))
+                said = Answering(Sub() main.AboutToolStripMenuItemClick(Nothing, EventArgs.Empty))
                 Assert.Equal("Desktop Sorter v3.0.0.0" & vbNewLine & vbNewLine & "Copyright © 2026", said(0))
             End Sub)
     End Sub

@@ -28,19 +28,29 @@ Public Class UpdateTests
     <Fact>
     Sub CheckShowsTheServerVersionAndYesDownloadsTheUpdate()
         File.Delete(Path.Combine(Application.StartupPath, "update.7z"))
-        WithUpdateServer(True, Sub()
-                                   Dim dialog = Program.updatedl
-                                   dialog.Show()
-                                   Dim said = Answering(Sub()
+        Try
+            WithUpdateServer(True, Sub()
+                                       Dim dialog = Program.updatedl
+                                       dialog.Show()
+                                       Dim said = Answering(Sub()
+                                                                dialog.Button1.PerformClick()
+                                                                WaitUntil(Function() dialog.updated)
+                                                            End Sub, "Yes")
+                                       Assert.Equal("3.0.0.0", dialog.cl_app_ver.Text)
+                                       Assert.Equal("3.1.0.0", dialog.sv_app_ver.Text)
+                                       Assert.Equal("An update is available.", dialog.lbl_answer.Text)
+                                       Assert.Equal({"An update is available. Would you like to download it now?", "Update download complete! Exit program to install update."}, said)
+                                       Assert.Equal(File.ReadAllBytes("desktopsorter/update.7z"), File.ReadAllBytes(Path.Combine(Application.StartupPath, "update.7z")))
+                                       File.WriteAllText("desktopsorter/sv_version", "10.0.0.0")
+                                       said = Answering(Sub()
                                                             dialog.Button1.PerformClick()
-                                                            WaitUntil(Function() dialog.updated)
-                                                        End Sub, "Yes")
-                                   Assert.Equal("3.0.0.0", dialog.cl_app_ver.Text)
-                                   Assert.Equal("3.1.0.0", dialog.sv_app_ver.Text)
-                                   Assert.Equal("An update is available.", dialog.lbl_answer.Text)
-                                   Assert.Equal({"An update is available. Would you like to download it now?", "Update download complete! Exit program to install update."}, said)
-                                   Assert.Equal(File.ReadAllBytes("desktopsorter/update.7z"), File.ReadAllBytes(Path.Combine(Application.StartupPath, "update.7z")))
-                               End Sub)
+                                                            WaitUntil(Function() dialog.btnStart.Enabled)
+                                                        End Sub, "No")
+                                       Assert.Equal("An update is available. Would you like to download it now?", said.Single())
+                                   End Sub)
+        Finally
+            File.WriteAllText("desktopsorter/sv_version", "3.1.0.0")
+        End Try
     End Sub
 
     <Fact>
