@@ -30,7 +30,7 @@ Public Partial Class MainForm
     ''' <summary>
     ''' The fade option, saved as "fade=".
     ''' </summary>
-    Public go As Boolean = False
+    Public fade As Boolean = False
     ''' <summary>
     ''' Collects file names, one per line, for the message after a sort and the one from btnList.
     ''' </summary>
@@ -636,7 +636,7 @@ Public Partial Class MainForm
         If Not File.Exists(Application.StartupPath & "\SETTINGS_" & SETTINGSNAME & ".DS3") Then
             sortdir.Text = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
             sorteddir.Text = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\Sorted Files"
-            go = False
+            fade = False
             vidaud = False
             ' Assigning sortdir.Text just above already ran Prescan through SortdirTextChanged;
             ' this repeats it with the same folder and mode.
@@ -651,7 +651,7 @@ Public Partial Class MainForm
                     ' Convert.ToBoolean reads back the "True" or "False" text that the closing
                     ' handler produces by concatenating the Booleans; a matching line without "="
                     ' throws.
-                    go = Convert.ToBoolean(setting.Split("=")(1))
+                    fade = Convert.ToBoolean(setting.Split("=")(1))
                 ElseIf setting.StartsWith("simple") Then
                     simple = Convert.ToBoolean(setting.Split("=")(1))
                 End If
@@ -708,7 +708,7 @@ Public Partial Class MainForm
         Try
             ' Line order must match MainFormLoad, which reads the two folders by position and the
             ' options by prefix.
-            File.WriteAllText(Application.StartupPath & "\SETTINGS_" & SETTINGSNAME & ".DS3", sortdir.Text & vbNewLine & sorteddir.Text & vbNewLine & "fade=" & go & vbNewLine & "simple=" & simple)
+            File.WriteAllText(Application.StartupPath & "\SETTINGS_" & SETTINGSNAME & ".DS3", sortdir.Text & vbNewLine & sorteddir.Text & vbNewLine & "fade=" & fade & vbNewLine & "simple=" & simple)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Desktop Sorter - Error")
         End Try
@@ -807,7 +807,7 @@ Public Partial Class MainForm
     ''' </summary>
     Public Sub Timer1Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timer1.Tick
         ' Stopping does not end this tick; the opacity step below still runs once.
-        If Not go Then timer1.Stop
+        If Not fade Then timer1.Stop
         ' oldloc stays at the starting position during the fade, so any offset from it keeps the
         ' window fading until the floor.
         If Me.Opacity > 0.75 And Not Me.Location = oldloc Then
@@ -825,7 +825,7 @@ Public Partial Class MainForm
     ''' the option is off.
     ''' </summary>
     Public Sub MainFormMove(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Move
-        If Not go Then Exit Sub
+        If Not fade Then Exit Sub
         o1 = False
         If timer1.Enabled = False Then
             timer1.start

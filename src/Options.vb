@@ -6,14 +6,14 @@ Public Class Options
 
     Public Sub OptionsLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) _
      Handles MyBase.Load
-        chFade.Checked = MainForm.go
+        chFade.Checked = MainForm.fade
         rbSimple.Checked = MainForm.simple
         rbAdvanced.Checked = Not MainForm.simple
     End Sub
 
     Public Sub BtnOKClick(ByVal sender As System.Object, ByVal e As System.EventArgs) _
      Handles btnOK.Click
-        MainForm.go = chFade.Checked
+        MainForm.fade = chFade.Checked
         MainForm.simple = rbSimple.Checked
         Me.Close()
     End Sub

@@ -26,7 +26,7 @@ Public Class OptionsTests
                                       dialog.btnCancel.PerformClick()
                                   End Sub)
                 Assert.True(main.simple)
-                Assert.False(main.go)
+                Assert.False(main.fade)
                 OpenOptions(main, Sub(dialog)
                                       shown = dialog.rbSimple.Checked And Not dialog.chFade.Checked
                                       dialog.btnCancel.PerformClick()

@@ -11,7 +11,7 @@ Public Class StartTests
                 Assert.Empty(said)
                 Assert.Equal(folder, main.sortdir.Text)
                 Assert.Equal(folder & "/out", main.sorteddir.Text)
-                Assert.True(main.go)
+                Assert.True(main.fade)
                 Assert.True(main.simple)
                 Assert.True(main.chArc.Checked And main.chDoc.Checked)
                 Assert.False(main.chApp.Enabled Or main.chImg.Enabled Or main.chMedia.Enabled)
@@ -26,14 +26,14 @@ Public Class StartTests
                 Dim folder As String = NewFolder()
                 Dim main = Start(folder, folder & "/out")
                 main.sorteddir.Text = folder & "/elsewhere"
-                main.go = True
+                main.fade = True
                 main.simple = True
                 main.Close()
                 Assert.Equal({folder, folder & "/elsewhere", "fade=True", "simple=True"}, File.ReadAllLines(SettingsFile()))
                 main = Program.MainForm
                 main.Show()
                 Assert.Equal(folder & "/elsewhere", main.sorteddir.Text)
-                Assert.True(main.go And main.simple)
+                Assert.True(main.fade And main.simple)
             End Sub)
     End Sub
 
