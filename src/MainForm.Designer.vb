@@ -48,10 +48,10 @@ Partial Class MainForm
         Me.Button1 = New System.Windows.Forms.Button
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FileToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
+        Me.CheckForUpdatesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.browseIndexToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.toolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
-        Me.FileToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.optionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.helpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -279,17 +279,17 @@ Partial Class MainForm
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem2, Me.browseIndexToolStripMenuItem, Me.toolStripSeparator1, Me.FileToolStripMenuItem1})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CheckForUpdatesToolStripMenuItem, Me.browseIndexToolStripMenuItem, Me.toolStripSeparator1, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "&File"
         '
-        'FileToolStripMenuItem2
+        'CheckForUpdatesToolStripMenuItem
         '
-        Me.FileToolStripMenuItem2.Name = "FileToolStripMenuItem2"
-        Me.FileToolStripMenuItem2.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.FileToolStripMenuItem2.Size = New System.Drawing.Size(170, 22)
-        Me.FileToolStripMenuItem2.Text = "Check for updates"
+        Me.CheckForUpdatesToolStripMenuItem.Name = "CheckForUpdatesToolStripMenuItem"
+        Me.CheckForUpdatesToolStripMenuItem.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.CheckForUpdatesToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.CheckForUpdatesToolStripMenuItem.Text = "Check for updates"
         '
         'browseIndexToolStripMenuItem
         '
@@ -302,11 +302,11 @@ Partial Class MainForm
         Me.toolStripSeparator1.Name = "toolStripSeparator1"
         Me.toolStripSeparator1.Size = New System.Drawing.Size(167, 6)
         '
-        'FileToolStripMenuItem1
+        'ExitToolStripMenuItem
         '
-        Me.FileToolStripMenuItem1.Name = "FileToolStripMenuItem1"
-        Me.FileToolStripMenuItem1.Size = New System.Drawing.Size(170, 22)
-        Me.FileToolStripMenuItem1.Text = "E&xit"
+        Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
+        Me.ExitToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.ExitToolStripMenuItem.Text = "E&xit"
         '
         'AboutToolStripMenuItem
         '
@@ -406,8 +406,8 @@ Partial Class MainForm
 	Friend WithEvents chMedia As System.Windows.Forms.CheckBox
 	Friend WithEvents SorterFLDR1 As System.Windows.Forms.FolderBrowserDialog
 	Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents FileToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents FileToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents CheckForUpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
 	Friend WithEvents Button1 As System.Windows.Forms.Button

@@ -684,11 +684,11 @@ Public Partial Class MainForm
         End If
     End Sub
     
-    Public Sub FileToolStripMenuItem1Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileToolStripMenuItem1.Click
+    Public Sub ExitToolStripMenuItemClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Application.Exit
     End Sub
     
-    Public Sub FileToolStripMenuItem2Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileToolStripMenuItem2.Click
+    Public Sub CheckForUpdatesToolStripMenuItemClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
         updatedl.ShowDialog
     End Sub
     
