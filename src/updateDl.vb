@@ -8,7 +8,7 @@ Public Partial Class updatedl
 	Dim localpath As String = Application.StartupPath
 	Dim sv_version As String()
 	Dim cl_version As String
-	Dim str_ver As String 'This is to fix something in button 1 click # 2
+	Dim versionCheck As Boolean 'This is to fix something in button 1 click # 2
 	Dim FileName As String = Nothing
 	Dim wait As Boolean = False
 	
@@ -49,7 +49,7 @@ Public Partial Class updatedl
 				End If
 			End If
 		End If
-		If CInt(str_ver) = 1 Then
+		If versionCheck Then
 			If Status = DotNetRemoting.DStatus.Complete Then
 				If Status <> DotNetRemoting.DStatus.Timeout Then
 					If Status <> DotNetRemoting.DStatus.Deleting Then
@@ -130,7 +130,7 @@ Public Partial Class updatedl
 			fd.Start() 'start download
 			btnstart.Enabled = False
 			btnstop.Enabled = True
-			str_ver = 1.ToString
+			versionCheck = True
 		Catch ex As Exception
 			'*Yung try catch na to, para to sa mga error handling
 			'pag nag karon ng problema, si ex ang taga labas ng error
