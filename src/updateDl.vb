@@ -61,11 +61,11 @@ Public Partial Class updatedl
 							If New Version(cl_app_ver.Text) < New Version(sv_app_ver.Text) Then
 								'new version
 								lbl_answer.Text = "An update is available."
-								Dim askUpper1 As MsgBoxResult
+								Dim askUpdate As MsgBoxResult
 
 								wait = True
-								askUpper1 = MsgBox("An update is available. Would you like to download it now?", MsgBoxStyle.YesNo)
-								Select Case askUpper1
+								askUpdate = MsgBox("An update is available. Would you like to download it now?", MsgBoxStyle.YesNo)
+								Select Case askUpdate
 									Case MsgBoxResult.Yes
 										downloadU()
 										wait = False
